@@ -7,6 +7,7 @@ Namespace ASP
 
     <System.Runtime.CompilerServices.CompilerGlobalScope()> Public Class laundry_uniformcollectionorreturnwash_aspx
         Inherits Global.Laundry_UniformCollectionORreturnWash
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object

@@ -1,0 +1,73 @@
+-- Laundry: uniform collection/return for washing.
+CREATE TABLE LD_DEPARTMENT (
+    DEPT_CODE varchar(10) PRIMARY KEY,
+    DEPT_NAME varchar(60) NOT NULL
+);
+
+CREATE TABLE LD_EMPLOYEE (
+    EMP_CODE  varchar(10) PRIMARY KEY,
+    EMP_NAME  varchar(60) NOT NULL,
+    EMP_DEPT  varchar(10) NOT NULL REFERENCES LD_DEPARTMENT
+);
+
+CREATE TABLE LD_UNIFORM_ITEM (
+    ITEM_CODE varchar(10) PRIMARY KEY,
+    ITEM_NAME varchar(60) NOT NULL
+);
+
+-- Uniforms issued to employees.
+CREATE TABLE LD_UNIFORM_ISSUE (
+    UIS_EMP  varchar(10) NOT NULL REFERENCES LD_EMPLOYEE,
+    UIS_ITEM varchar(10) NOT NULL REFERENCES LD_UNIFORM_ITEM,
+    UIS_QTY  numeric NOT NULL,
+    PRIMARY KEY (UIS_EMP, UIS_ITEM)
+);
+
+CREATE TABLE LD_CANCEL_REASON (
+    RS_CODE  varchar(10) PRIMARY KEY,
+    RSC_DESC varchar(100) NOT NULL
+);
+
+-- Per HO: are cancellation reasons taken from the master (Y) or typed (N).
+CREATE TABLE LD_PARAMETER (
+    LPC_MHCODE               varchar(10) PRIMARY KEY,
+    LPC_CANCEL_REASON_MASTER char(1) NOT NULL DEFAULT 'N'
+);
+
+CREATE TABLE MANDATORY_FIELDS (
+    MDC_MODULE varchar(10) NOT NULL,
+    MDC_SCREEN varchar(60) NOT NULL,
+    MDC_FIELD  varchar(60) NOT NULL,
+    PRIMARY KEY (MDC_MODULE, MDC_SCREEN, MDC_FIELD)
+);
+
+CREATE TABLE DOC_COUNTER (
+    DCN_DOCTYPE integer PRIMARY KEY,
+    DCN_LASTNO  integer NOT NULL DEFAULT 0
+);
+
+CREATE TABLE LD_UNIFORM_WASH_HDR (
+    UCWN_SERIAL         integer PRIMARY KEY,
+    UCWN_REFNO          integer,
+    UCWD_REFDATE        date NOT NULL,
+    UCWC_REMARKS        varchar(100),
+    UCWC_USER           varchar(20),
+    UCWC_MHCODE         varchar(10),
+    UCWD_ENTRYDATE      timestamp NOT NULL DEFAULT now(),
+    UCWC_CANCELLED      char(1) NOT NULL DEFAULT 'N',
+    UCWC_CANCEL_USER    varchar(20),
+    UCWC_CANCEL_REMARKS varchar(250),
+    UCWD_CANCEL_DATE    timestamp
+);
+
+CREATE TABLE LD_UNIFORM_WASH_DTL (
+    UCWN_SERIAL       integer NOT NULL REFERENCES LD_UNIFORM_WASH_HDR,
+    UCWN_SLNO         integer NOT NULL,
+    UCWC_DEPT         varchar(10) NOT NULL REFERENCES LD_DEPARTMENT,
+    UCWC_EMP          varchar(10) NOT NULL REFERENCES LD_EMPLOYEE,
+    UCWC_ITEM         varchar(10) NOT NULL REFERENCES LD_UNIFORM_ITEM,
+    UCWN_RECEIVED_QTY numeric NOT NULL DEFAULT 0,
+    UCWN_RETURNED_QTY numeric NOT NULL DEFAULT 0,
+    UCWC_MHCODE       varchar(10),
+    PRIMARY KEY (UCWN_SERIAL, UCWN_SLNO)
+);

@@ -30,12 +30,15 @@ Public Class GenFunction
         Return DateTime.TryParseExact(text, format, CultureInfo.InvariantCulture, DateTimeStyles.None, value)
     End Function
 
-    ''' <summary>Registers a script with the page's ScriptManager; addScriptTag runs it when the document is ready.</summary>
+    ''' <summary>
+    ''' Registers a script with the page's ScriptManager; addScriptTag runs it when the document is ready.
+    ''' Callers pass single statements without a closing semicolon: it is added, as the blocks are joined.
+    ''' </summary>
     Public Sub RunScript(ByVal page As Page, ByVal Script As String, ByVal addScriptTag As Boolean)
         If (addScriptTag) Then
             Script = "$(document).ready(function() {   " + Script + "});"
         End If
-        System.Web.UI.ScriptManager.RegisterClientScriptBlock(page, page.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script, True)
+        System.Web.UI.ScriptManager.RegisterClientScriptBlock(page, page.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script & ";", True)
     End Sub
 
 End Class

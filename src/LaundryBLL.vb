@@ -142,6 +142,22 @@ Namespace Cylaza.Sysatro.CAS.Domain
             Return Convert.ToString(DbAccess.GetScalar("SELECT DEPT_NAME FROM LD_DEPARTMENT WHERE DEPT_CODE = @code", New NpgsqlParameter("code", Convert.ToString(deptCode))))
         End Function
 
+        ''' <summary>Code, Name of the departments whose names contain the text.</summary>
+        Public Function GetDepartmentsVIAname(ByVal term As String) As DataTable
+            Return DbAccess.GetDataTable("SELECT DEPT_CODE AS ""Code"", DEPT_NAME AS ""Name"" FROM LD_DEPARTMENT WHERE strpos(lower(DEPT_NAME), lower(@term)) > 0 ORDER BY DEPT_NAME", New NpgsqlParameter("term", Convert.ToString(term)))
+        End Function
+
+        ''' <summary>Code, Name of the employees of a department whose names contain the text.</summary>
+        Public Function GetEmployeesVIAdeptCode(ByVal deptCode As String, ByVal term As String) As DataTable
+            Return DbAccess.GetDataTable("SELECT EMP_CODE AS ""Code"", EMP_NAME AS ""Name"" FROM LD_EMPLOYEE WHERE EMP_DEPT = @dept AND strpos(lower(EMP_NAME), lower(@term)) > 0 ORDER BY EMP_NAME",
+                New NpgsqlParameter("dept", Convert.ToString(deptCode)), New NpgsqlParameter("term", Convert.ToString(term)))
+        End Function
+
+        ''' <summary>Code, Name of the uniform items whose names contain the text.</summary>
+        Public Function GetUniformItemsVIAname(ByVal term As String) As DataTable
+            Return DbAccess.GetDataTable("SELECT ITEM_CODE AS ""Code"", ITEM_NAME AS ""Name"" FROM LD_UNIFORM_ITEM WHERE strpos(lower(ITEM_NAME), lower(@term)) > 0 ORDER BY ITEM_NAME", New NpgsqlParameter("term", Convert.ToString(term)))
+        End Function
+
         ''' <summary>Cancels an open washing document; False when there is none.</summary>
         Public Function CancelLaundryRequest(ByVal docNo As Integer, ByVal userCode As String, ByVal remark As String) As Boolean
             Using con As NpgsqlConnection = DbAccess.OpenConnection(), cmd As New NpgsqlCommand("UPDATE LD_UNIFORM_WASH_HDR SET UCWC_CANCELLED = 'Y', UCWC_CANCEL_USER = @user, UCWC_CANCEL_REMARKS = @remark, UCWD_CANCEL_DATE = now() WHERE UCWN_SERIAL = @docno AND UCWC_CANCELLED = 'N'", con)

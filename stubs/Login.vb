@@ -45,7 +45,7 @@ Public Class LoginStandIn
     End Function
 
     Private Function Page(ByVal title As String, ByVal body As String) As String
-        Return "<!DOCTYPE html><html><head><title>" & title & "</title>" &
+        Return "<!DOCTYPE html><html><head><title>" & title & "</title><link rel=""icon"" href=""Img/favicon.ico"">" &
             "<link rel=""stylesheet"" href=""jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css"">" &
             "<script src=""node_modules/jquery/dist/jquery.min.js""></script>" &
             "<script src=""node_modules/jquery-ui-dist/jquery-ui.min.js""></script>" &

@@ -1,6 +1,5 @@
 Imports Cylaza.Sysatro.CAS.Core
 Imports Cylaza.Sysatro.CAS.Domain
-Imports Npgsql
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -130,10 +129,7 @@ Public Class SettingsAndGenFunctionTests
 
     <Fact>
     Public Sub MandatoryFieldsOfAModule()
-        Using con As New NpgsqlConnection(System.Configuration.ConfigurationManager.AppSettings("LaundryConnection")), cmd As New NpgsqlCommand("INSERT INTO MANDATORY_FIELDS VALUES ('XT', 'UNIFORM WASHING', 'ReceivedQTY') ON CONFLICT DO NOTHING", con)
-            con.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        ScreenTests.Execute("INSERT INTO MANDATORY_FIELDS VALUES ('XT', 'UNIFORM WASHING', 'ReceivedQTY') ON CONFLICT DO NOTHING")
         Dim dt As DataTable = New SettingsBLL().GetMandatoryFieldsForModule("XT")
         Assert.Single(dt.Select("[MDC_SCREEN]='UNIFORM WASHING' AND [MDC_FIELD]='ReceivedQTY'"))
         Assert.Equal(0, New SettingsBLL().GetMandatoryFieldsForModule("ZZ").Rows.Count)

@@ -38,7 +38,7 @@ Public Class ScreenTests
 
     Private ReadOnly objlnr As New LaundryBLL
 
-    Private Shared Function Execute(ByVal sql As String, Optional ByVal docNo As Integer = 0) As Object
+    Friend Shared Function Execute(ByVal sql As String, Optional ByVal docNo As Integer = 0) As Object
         Using con As New NpgsqlConnection(System.Configuration.ConfigurationManager.AppSettings("LaundryConnection")), cmd As New NpgsqlCommand(sql, con)
             con.Open()
             cmd.Parameters.AddWithValue("docno", docNo)

@@ -58,6 +58,13 @@ Public Class ScreenTests
         Return docNo
     End Function
 
+    Private Shared Function OpenedFromList(ByVal docNo As Integer) As ScreenClient
+        Dim c = ScreenClient.SignedIn()
+        c.Click("cmdSearch")
+        c.Click(c.GridRows()(docNo))
+        Return c
+    End Function
+
     <Fact>
     Public Sub OpeningANewDocumentShowsTheEntryWithAnEmptyGrid()
         Dim c = ScreenClient.SignedIn()
@@ -195,9 +202,7 @@ Public Class ScreenTests
     <Fact>
     Public Sub ASavedDocumentOpensFromTheListAndByUrl()
         Dim docNo As Integer = SavedDocument("09/06/2026", "opened")
-        Dim c = ScreenClient.SignedIn()
-        c.Click("cmdSearch")
-        c.Click(c.GridRows()(docNo))
+        Dim c = OpenedFromList(docNo)
         Assert.Equal("09/06/2026", c.Fields("txtDate"))
         Assert.Equal("opened", c.Fields("txtRemarks"))
         Assert.Equal(docNo.ToString(), c.ValueOf("txtDocNo"))
@@ -230,9 +235,7 @@ Public Class ScreenTests
     <Fact>
     Public Sub CancellingWithoutAReasonIsRefused()
         Dim docNo As Integer = SavedDocument("11/06/2026", "")
-        Dim c = ScreenClient.SignedIn()
-        c.Click("cmdSearch")
-        c.Click(c.GridRows()(docNo))
+        Dim c = OpenedFromList(docNo)
         c.Click("CancelConfirm")
         Assert.Equal({"Error: Please select a Reason"}, c.Messages())
         Assert.Single(objlnr.GetSearchGridUniformCollectionWashing(New DateTime, New DateTime, "", docNo).Rows)

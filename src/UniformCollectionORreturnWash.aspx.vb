@@ -126,7 +126,7 @@ Public Class Laundry_UniformCollectionORreturnWash
 
     Public Sub setBaseControlsDisabled()
         Try
-            RunScript("$('#txtDate').attr('disabled', 'disabled');")
+            RunScript("$('#txtDate').attr('disabled', 'disabled');", True)
             Session("statusBaseControl") = "disabled"
         Catch ex As Exception
             Dim objGenFun As New GenFunction
@@ -228,7 +228,7 @@ Public Class Laundry_UniformCollectionORreturnWash
                 LoadMandatoryFields()
             End If
         Catch ex As Exception
-            RunScript("ShowError('Error','" & ex.Message & "');")
+            RunScript("ShowError('Error','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');")
             Dim objGenFun As New GenFunction
             objGenFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
             LoadMandatoryFields()
@@ -280,7 +280,7 @@ Public Class Laundry_UniformCollectionORreturnWash
             txtDateSearch.Value = ""
             txtEntryDate.Value = ""
             txtDocNoSearch.Value = ""
-            txtRemarks.Value = ""
+            txtRemarksSearch.Value = ""
             fillGrid()
             LoadMandatoryFields()
 
@@ -306,6 +306,9 @@ Public Class Laundry_UniformCollectionORreturnWash
                 Dim addCommandArgs As New CommandEventArgs(imgAdd.CommandName, imgAdd.CommandArgument)
                 Dim addItemArgs As New RepeaterCommandEventArgs(DirectCast(rptItemSelection.Controls(rptItemSelection.Controls.Count - 1), RepeaterItem), imgAdd, addCommandArgs)
                 rptItemSelection_ItemCommand(imgAdd, addItemArgs)
+                If ViewState("Added") <> "Y" Then
+                    Exit Sub
+                End If
             End If
 
             Dim bol As Boolean = validateHeader()
@@ -365,7 +368,7 @@ Public Class Laundry_UniformCollectionORreturnWash
             End If
 
         Catch ex As Exception
-            RunScript("ShowError('Error','" & ex.Message & "');")
+            RunScript("ShowError('Error','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');")
             Dim objGenFun As New GenFunction
             objGenFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         Finally
@@ -580,6 +583,7 @@ Public Class Laundry_UniformCollectionORreturnWash
                                     DirectCast(rptEditItem.FindControl("txtITEMS"), TextBox).Text = CType(rptItemSelection.Items(index).FindControl("hidItemName"), HtmlInputHidden).Value
                                     DirectCast(rptEditItem.FindControl("txtITEMhideList"), HtmlInputHidden).Value = CType(rptItemSelection.Items(index).FindControl("hidItemCode"), HtmlInputHidden).Value
                                     DirectCast(rptEditItem.FindControl("TXTQOH"), TextBox).Text = CType(rptItemSelection.Items(index).FindControl("HIDQOH"), HtmlInputHidden).Value
+                                    DirectCast(rptEditItem.FindControl("hidEmpQoh"), HtmlInputHidden).Value = objlnr.GetEmployeeQoh(CType(rptItemSelection.Items(index).FindControl("hidItemCode"), HtmlInputHidden).Value, CType(rptItemSelection.Items(index).FindControl("hidDeptCode"), HtmlInputHidden).Value, CType(rptItemSelection.Items(index).FindControl("hidEmpCode"), HtmlInputHidden).Value)
                                     DirectCast(rptEditItem.FindControl("txtReceivedQTY"), TextBox).Text = CType(rptItemSelection.Items(index).FindControl("hidReceivedQty"), HtmlInputHidden).Value
                                     DirectCast(rptEditItem.FindControl("txtReturnedQTY"), TextBox).Text = CType(rptItemSelection.Items(index).FindControl("hidReturnedQty"), HtmlInputHidden).Value
                                     DirectCast(rptEditItem.FindControl("hidFootItemSlno"), HtmlInputHidden).Value = CType(rptItemSelection.Items(index).FindControl("hidSLno"), HtmlInputHidden).Value
@@ -605,7 +609,7 @@ Public Class Laundry_UniformCollectionORreturnWash
             End Select
 
         Catch ex As Exception
-            RunScript("ShowError('Warning','" & ex.Message & "');")
+            RunScript("ShowError('Warning','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');")
             Dim objGenFun As New GenFunction
             objGenFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
@@ -650,6 +654,7 @@ Public Class Laundry_UniformCollectionORreturnWash
     Protected Sub grdList_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles grdList.RowCommand
         Try
             If e.CommandName = "EditItem" Then
+                GetParameters()
                 ListGridViewforSearch(e.CommandArgument)
                 Session.Add("statusBaseControl", "disabled")
                 tdDoc.Visible = True
@@ -733,6 +738,7 @@ Public Class Laundry_UniformCollectionORreturnWash
             DataEntryVisible()
             LoadMandatoryFields()
         Catch ex As Exception
+            RunScript("ShowError('Error','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');")
             Dim objGenFun As New GenFunction
             objGenFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
@@ -817,6 +823,9 @@ Public Class Laundry_UniformCollectionORreturnWash
         Try
             If e.Row.RowType = DataControlRowType.Header Then
                 e.Row.TableSection = TableRowSection.TableHeader
+            ElseIf e.Row.RowType = DataControlRowType.DataRow Then
+                '' A full postback: the cancel settings and reasons lie outside UpdatePanel1
+                ScriptManger1.RegisterPostBackControl(e.Row.FindControl("imgEdit1"))
             End If
         Catch ex As Exception
             Dim objGenFun As New GenFunction

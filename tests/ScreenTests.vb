@@ -58,9 +58,11 @@ Public Class ScreenTests
         Return docNo
     End Function
 
+    ''' <summary>The list's edit button posts the whole page (not UpdatePanel1 alone), as a browser then renders the cancel settings.</summary>
     Private Shared Function OpenedFromList(ByVal docNo As Integer) As ScreenClient
         Dim c = ScreenClient.SignedIn()
         c.Click("cmdSearch")
+        Assert.Contains("'" & c.GridRows()(docNo) & "'", Text.RegularExpressions.Regex.Match(c.Html, "_updateControls\(\[[^\]]*\], \[[^\]]*\], \[([^\]]*)\]").Groups(1).Value)
         c.Click(c.GridRows()(docNo))
         Return c
     End Function
@@ -146,7 +148,8 @@ Public Class ScreenTests
         Assert.Equal("1", c.Fields(c.Footer("hidFootItemSlno")))
         Assert.Equal("E", c.Fields("hdnMode"))
 
-        c.AddRow("D01|Nursing", "E001|Anna Joseph", "U02|Scrub Trouser", "2", "")
+        c.Fields(c.Footer("txtReceivedQTY")) = "2"
+        c.Click(c.Footer("imgAdd"))
         Assert.Equal(2, c.Rows().Count)
         Assert.EndsWith("|Anna Joseph|Scrub Trouser|" & objlnr.GetQoh("U02", "D01", "E001") & "|2|0", c.Rows()(0))
 
@@ -161,6 +164,26 @@ Public Class ScreenTests
         c.Click(c.Footer("imgClear"))
         Assert.Contains("$('#rptItemSelection_txtDEPT').val('');", c.Html)
         Assert.Contains("$('#rptItemSelection_txtReceivedQTY').val('');", c.Html)
+    End Sub
+
+    <Fact>
+    Public Sub SavingAddsTheFooterRowFirstAndStopsWhenTheRowIsRefused()
+        Execute("UPDATE LD_UNIFORM_ISSUE SET UIS_QTY = UIS_QTY + 1 WHERE UIS_ITEM IN ('U02', 'U03')")
+        Dim docNo As Integer = objlnr.GetNextDocNoUnfrmCollectionWashing(5)
+        Dim c = ScreenClient.SignedIn()
+        c.AddRow("D01|Nursing", "E001|Anna Joseph", "U02|Scrub Trouser", "1", "")
+        c.FillFooter("D02|Housekeeping", "", "U03|Apron", "1", "")
+        c.Click("cmdSave", New Dictionary(Of String, String) From {{"txtDate", "12/06/2026"}})
+        Assert.Equal({"Warning: Employee Name cannot be blank"}, c.Messages())
+        Assert.Single(c.Rows())
+        Assert.Equal(0, objlnr.GetHeaderSearchResult(docNo, "uniformCollectionWashing").Rows.Count)
+
+        c.FillFooter("D02|Housekeeping", "E003|Maria Thomas", "U03|Apron", "", "")
+        c.Click("btnQoh")
+        c.FillFooter("D02|Housekeeping", "E003|Maria Thomas", "U03|Apron", "1", "")
+        c.Click("cmdSave")
+        Assert.Equal({"Info: Data saved successfully"}, c.Messages())
+        Assert.Equal(2, objlnr.GetDtlsSearchResult(docNo, "uniformCollectionWashing", DateTime.MinValue, DateTime.MinValue).Rows.Count)
     End Sub
 
     <Fact>
@@ -206,9 +229,8 @@ Public Class ScreenTests
         Assert.Equal("09/06/2026", c.Fields("txtDate"))
         Assert.Equal("opened", c.Fields("txtRemarks"))
         Assert.Equal(docNo.ToString(), c.ValueOf("txtDocNo"))
-        Assert.Contains("$('#txtDate').attr('disabled', 'disabled');", c.Html)
+        Assert.Contains("$(document).ready(function() {   $('#txtDate').attr('disabled', 'disabled');", c.Html)
         Assert.Equal({"1|Nursing|Anna Joseph|Scrub Trouser|" & objlnr.GetQoh("U02", "D01", "E001") & "|1|0"}, c.Rows())
-        Assert.False(c.Fields.ContainsKey("ddlRemarks"))
 
         Dim byUrl = ScreenClient.SignedIn(query:="?DoctrNo=" & docNo)
         Assert.Equal(c.Rows(), byUrl.Rows())
@@ -233,11 +255,25 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub CancellingWithoutAReasonIsRefused()
+    Public Sub ADocumentOpenedFromTheListIsCancelledWithAListedReason()
         Dim docNo As Integer = SavedDocument("11/06/2026", "")
         Dim c = OpenedFromList(docNo)
-        c.Click("CancelConfirm")
-        Assert.Equal({"Error: Please select a Reason"}, c.Messages())
+        c.Click("CancelConfirm", New Dictionary(Of String, String) From {{"ddlRemarks", "R03"}})
+        Assert.Equal({"Informtion: Uniform Request Cancelled"}, c.Messages())
+        Assert.Equal("tester/Duplicate entry", Execute("SELECT UCWC_CANCEL_USER || '/' || UCWC_CANCEL_REMARKS FROM LD_UNIFORM_WASH_HDR WHERE UCWN_SERIAL = @docno", docNo))
+    End Sub
+
+    <Fact>
+    Public Sub CancellingWithoutAReasonIsRefused()
+        Dim docNo As Integer = SavedDocument("11/06/2026", "")
+        Execute("CREATE TABLE KEPT_CANCEL_REASON AS SELECT * FROM LD_CANCEL_REASON; DELETE FROM LD_CANCEL_REASON")
+        Try
+            Dim c = OpenedFromList(docNo)
+            c.Click("CancelConfirm")
+            Assert.Equal({"Error: Please select a Reason"}, c.Messages())
+        Finally
+            Execute("INSERT INTO LD_CANCEL_REASON SELECT * FROM KEPT_CANCEL_REASON; DROP TABLE KEPT_CANCEL_REASON")
+        End Try
         Assert.Single(objlnr.GetSearchGridUniformCollectionWashing(New DateTime, New DateTime, "", docNo).Rows)
     End Sub
 

@@ -114,7 +114,7 @@ Public Class Laundry_UniformCollectionORreturnWash
     Sub initializeDatas()
         Try
             Dim objlnr As New Cylaza.Sysatro.CAS.Domain.LaundryBLL
-            Dim bol As Boolean = FillRepeater()
+            FillRepeater()
             Me.txtDocNo.Value = Val(objlnr.GetNextDocNoUnfrmCollectionWashing(5))
             tdDoc.Visible = False
         Catch ex As Exception
@@ -178,8 +178,6 @@ Public Class Laundry_UniformCollectionORreturnWash
 
         Try
             SearchVisible()
-            Dim fDate As DateTime = Today.AddDays(-10)
-            Dim tDate As DateTime = Today
             Me.txtDateSearch.Value = ""
             txtEntryDate.Value = ""
 
@@ -322,7 +320,6 @@ Public Class Laundry_UniformCollectionORreturnWash
 
             Dim bolsave As Boolean
             Dim objGenFun As New GenFunction
-            Dim dtLnrConf As New DataTable
             Dim dToDate As New DateTime
             bolsave = False
 
@@ -774,7 +771,7 @@ Public Class Laundry_UniformCollectionORreturnWash
     End Sub
 
     Protected Sub CancelConfirm_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelConfirm.ServerClick
-        Dim objinpencopy As New Cylaza.Sysatro.CAS.Domain.LaundryBLL
+        Dim objlnr As New Cylaza.Sysatro.CAS.Domain.LaundryBLL
         Dim CancelDocNo As String = txtDocNo.Value
         Dim CancelRemark As String = ""
         Dim status As Boolean
@@ -789,7 +786,7 @@ Public Class Laundry_UniformCollectionORreturnWash
                 Exit Sub
             End If
         End If
-        status = objinpencopy.CancelLaundryRequest(Int32.Parse(CancelDocNo), Session("UserCode"), CancelRemark)
+        status = objlnr.CancelLaundryRequest(Int32.Parse(CancelDocNo), Session("UserCode"), CancelRemark)
         If status Then
             objGenFun.RunScript(Me, "ShowError('Informtion','Uniform Request Cancelled');setTimeout(function(){window.parent.$('#CallingPageDiv').dialog('close');},5000);", False)
             LoadMandatoryFields()

@@ -9,7 +9,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
 
         ''' <summary>The HO's flag "cancellation reasons from the master" (Y/N); N where the HO has none.</summary>
         Public Function LoadParameterForLaundry(ByVal hoCode As String) As String
-            Dim flag As Object = DbAccess.GetScalar("SELECT LPC_CANCEL_REASON_MASTER FROM LD_PARAMETER WHERE LPC_MHCODE = @ho", New NpgsqlParameter("ho", Convert.ToString(hoCode)))
+            Dim flag As Object = DbAccess.GetScalar("SELECT LPC_CANCEL_REASON_MASTER FROM LD_PARAMETER WHERE LPC_MHCODE = @ho", New NpgsqlParameter("ho", hoCode))
             If flag Is Nothing OrElse IsDBNull(flag) Then
                 Return "N"
             End If
@@ -35,9 +35,9 @@ Namespace Cylaza.Sysatro.CAS.Domain
                     cmd.Parameters.AddWithValue("refno", dto.ReferenceNo)
                     cmd.Parameters.AddWithValue("refdate", dto.ReferenceDate.Date)
                     ' The page doubles quotes for an SQL literal; the text is stored as the user typed it.
-                    cmd.Parameters.AddWithValue("remarks", Convert.ToString(dto.Remarks).Replace("''", "'"))
-                    cmd.Parameters.AddWithValue("user", Convert.ToString(dto.User))
-                    cmd.Parameters.AddWithValue("mhcode", Convert.ToString(dto.MhCode))
+                    cmd.Parameters.AddWithValue("remarks", dto.Remarks.Replace("''", "'"))
+                    cmd.Parameters.AddWithValue("user", dto.User)
+                    cmd.Parameters.AddWithValue("mhcode", dto.MhCode)
                     If cmd.ExecuteNonQuery() = 0 Then
                         cmd.CommandText = "INSERT INTO LD_UNIFORM_WASH_HDR (UCWN_SERIAL, UCWN_REFNO, UCWD_REFDATE, UCWC_REMARKS, UCWC_USER, UCWC_MHCODE, UCWD_ENTRYDATE) VALUES (@serial, @refno, @refdate, @remarks, @user, @mhcode, now())"
                         cmd.ExecuteNonQuery()
@@ -57,7 +57,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
                         cmdDtl.Parameters.AddWithValue("item", dtl.Item)
                         cmdDtl.Parameters.AddWithValue("received", dtl.Received_QTY)
                         cmdDtl.Parameters.AddWithValue("returned", dtl.Returned_QTY)
-                        cmdDtl.Parameters.AddWithValue("mhcode", Convert.ToString(dtl.MhCode))
+                        cmdDtl.Parameters.AddWithValue("mhcode", dtl.MhCode)
                         cmdDtl.ExecuteNonQuery()
                     Next
                     trn.Commit()
@@ -65,7 +65,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
                 Return True
             Catch ex As NpgsqlException
                 Dim objGenFun As New GenFunction
-                objGenFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message, ex, Convert.ToString(dto.User), "UNIFORM WASHING")
+                objGenFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message, ex, dto.User, "UNIFORM WASHING")
                 Return False
             End Try
         End Function
@@ -124,46 +124,46 @@ Namespace Cylaza.Sysatro.CAS.Domain
         Public Function GetQoh(ByVal itemCode As String, ByVal deptCode As String, ByVal empCode As String) As Decimal
             Return Convert.ToDecimal(DbAccess.GetScalar("SELECT COALESCE(SUM(D.UCWN_RECEIVED_QTY - D.UCWN_RETURNED_QTY), 0) FROM LD_UNIFORM_WASH_DTL D JOIN LD_UNIFORM_WASH_HDR H ON H.UCWN_SERIAL = D.UCWN_SERIAL " &
                 "WHERE H.UCWC_CANCELLED = 'N' AND D.UCWC_ITEM = @item AND D.UCWC_DEPT = @dept AND D.UCWC_EMP = @emp",
-                New NpgsqlParameter("item", Convert.ToString(itemCode)), New NpgsqlParameter("dept", Convert.ToString(deptCode)), New NpgsqlParameter("emp", Convert.ToString(empCode))))
+                New NpgsqlParameter("item", itemCode), New NpgsqlParameter("dept", deptCode), New NpgsqlParameter("emp", empCode)))
         End Function
 
         ''' <summary>What the employee still holds of the item: uniforms issued to them minus those at the laundry.</summary>
         Public Function GetEmployeeQoh(ByVal itemCode As String, ByVal deptCode As String, ByVal empCode As String) As Decimal
             Dim issued As Decimal = Convert.ToDecimal(DbAccess.GetScalar("SELECT COALESCE(SUM(UIS_QTY), 0) FROM LD_UNIFORM_ISSUE WHERE UIS_ITEM = @item AND UIS_EMP = @emp",
-                New NpgsqlParameter("item", Convert.ToString(itemCode)), New NpgsqlParameter("emp", Convert.ToString(empCode))))
+                New NpgsqlParameter("item", itemCode), New NpgsqlParameter("emp", empCode)))
             Return issued - GetQoh(itemCode, deptCode, empCode)
         End Function
 
         Public Function GetEmpNameVIAempCode(ByVal empCode As String) As String
-            Return Convert.ToString(DbAccess.GetScalar("SELECT EMP_NAME FROM LD_EMPLOYEE WHERE EMP_CODE = @code", New NpgsqlParameter("code", Convert.ToString(empCode))))
+            Return Convert.ToString(DbAccess.GetScalar("SELECT EMP_NAME FROM LD_EMPLOYEE WHERE EMP_CODE = @code", New NpgsqlParameter("code", empCode)))
         End Function
 
         Public Function GetDeptNameVIAdeptCode(ByVal deptCode As String) As String
-            Return Convert.ToString(DbAccess.GetScalar("SELECT DEPT_NAME FROM LD_DEPARTMENT WHERE DEPT_CODE = @code", New NpgsqlParameter("code", Convert.ToString(deptCode))))
+            Return Convert.ToString(DbAccess.GetScalar("SELECT DEPT_NAME FROM LD_DEPARTMENT WHERE DEPT_CODE = @code", New NpgsqlParameter("code", deptCode)))
         End Function
 
         ''' <summary>Code, Name of the departments whose names contain the text.</summary>
         Public Function GetDepartmentsVIAname(ByVal term As String) As DataTable
-            Return DbAccess.GetDataTable("SELECT DEPT_CODE AS ""Code"", DEPT_NAME AS ""Name"" FROM LD_DEPARTMENT WHERE strpos(lower(DEPT_NAME), lower(@term)) > 0 ORDER BY DEPT_NAME", New NpgsqlParameter("term", Convert.ToString(term)))
+            Return DbAccess.GetDataTable("SELECT DEPT_CODE AS ""Code"", DEPT_NAME AS ""Name"" FROM LD_DEPARTMENT WHERE strpos(lower(DEPT_NAME), lower(@term)) > 0 ORDER BY DEPT_NAME", New NpgsqlParameter("term", term))
         End Function
 
         ''' <summary>Code, Name of the employees of a department whose names contain the text.</summary>
         Public Function GetEmployeesVIAdeptCode(ByVal deptCode As String, ByVal term As String) As DataTable
             Return DbAccess.GetDataTable("SELECT EMP_CODE AS ""Code"", EMP_NAME AS ""Name"" FROM LD_EMPLOYEE WHERE EMP_DEPT = @dept AND strpos(lower(EMP_NAME), lower(@term)) > 0 ORDER BY EMP_NAME",
-                New NpgsqlParameter("dept", Convert.ToString(deptCode)), New NpgsqlParameter("term", Convert.ToString(term)))
+                New NpgsqlParameter("dept", deptCode), New NpgsqlParameter("term", term))
         End Function
 
         ''' <summary>Code, Name of the uniform items whose names contain the text.</summary>
         Public Function GetUniformItemsVIAname(ByVal term As String) As DataTable
-            Return DbAccess.GetDataTable("SELECT ITEM_CODE AS ""Code"", ITEM_NAME AS ""Name"" FROM LD_UNIFORM_ITEM WHERE strpos(lower(ITEM_NAME), lower(@term)) > 0 ORDER BY ITEM_NAME", New NpgsqlParameter("term", Convert.ToString(term)))
+            Return DbAccess.GetDataTable("SELECT ITEM_CODE AS ""Code"", ITEM_NAME AS ""Name"" FROM LD_UNIFORM_ITEM WHERE strpos(lower(ITEM_NAME), lower(@term)) > 0 ORDER BY ITEM_NAME", New NpgsqlParameter("term", term))
         End Function
 
         ''' <summary>Cancels an open washing document; False when there is none.</summary>
         Public Function CancelLaundryRequest(ByVal docNo As Integer, ByVal userCode As String, ByVal remark As String) As Boolean
             Using con As NpgsqlConnection = DbAccess.OpenConnection(), cmd As New NpgsqlCommand("UPDATE LD_UNIFORM_WASH_HDR SET UCWC_CANCELLED = 'Y', UCWC_CANCEL_USER = @user, UCWC_CANCEL_REMARKS = @remark, UCWD_CANCEL_DATE = now() WHERE UCWN_SERIAL = @docno AND UCWC_CANCELLED = 'N'", con)
                 cmd.Parameters.AddWithValue("docno", docNo)
-                cmd.Parameters.AddWithValue("user", Convert.ToString(userCode))
-                cmd.Parameters.AddWithValue("remark", Convert.ToString(remark))
+                cmd.Parameters.AddWithValue("user", userCode)
+                cmd.Parameters.AddWithValue("remark", remark)
                 Return cmd.ExecuteNonQuery() > 0
             End Using
         End Function

@@ -20,7 +20,7 @@ Public Class LaundryLookup
         Dim objGenFun As New GenFunction
         objGenFun.CheckSession()
         Dim objlnr As New Cylaza.Sysatro.CAS.Domain.LaundryBLL
-        Dim term As String = Convert.ToString(context.Request("term"))
+        Dim term As String = context.Request("term")
         Dim dtResult As DataTable
         Select Case context.Request("type")
             Case "DEPT"

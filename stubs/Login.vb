@@ -18,10 +18,10 @@ Public Class LoginStandIn
         Dim message As String = ""
         context.Response.ContentType = "text/html"
         If context.Request.HttpMethod = "POST" Then
-            Dim userCode As String = Convert.ToString(context.Request.Form("UserCode")).Trim()
+            Dim userCode As String = context.Request.Form("UserCode").Trim()
             If userCode <> "" Then
                 context.Session("UserCode") = userCode
-                context.Session("HoCode") = Convert.ToString(context.Request.Form("HoCode")).Trim()
+                context.Session("HoCode") = context.Request.Form("HoCode").Trim()
                 context.Response.Write(Page("Laundry", CallingPage(userCode)))
                 Return
             End If
